@@ -52,10 +52,14 @@ Module Ui
   End Sub
 
   ''' <summary>
-  ''' Runs Body with Main shown, as the program shows it.
+  ''' Runs Body with Main shown, as the program shows it, after IpList.xml is written from IpList
+  ''' where one is given.
   ''' </summary>
-  Sub WithMain(ByVal Body As Action(Of Main))
+  Sub WithMain(ByVal Body As Action(Of Main), Optional ByVal IpList As XElement = Nothing)
     Run(Sub()
+          If IpList IsNot Nothing Then
+            IpList.Save("IpList.xml")
+          End If
           Using f As New Main
             f.Show()
             Application.DoEvents()
