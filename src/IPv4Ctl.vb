@@ -30,9 +30,10 @@ Namespace IPv4Ctl
       End Get
       Set(ByVal value As String)
         Dim Parts() As String = If(value, "").Split("."c)
+        Dim Boxes() As TextBox = Fields
         Filling = True
         For i As Integer = 0 To 3
-          Fields(i).Text = If(i < Parts.Length, Parts(i), "")
+          Boxes(i).Text = If(i < Parts.Length, Parts(i), "")
         Next
         Filling = False
         RaiseEvent IpChanged()
