@@ -81,7 +81,7 @@ Public Class Main
 
   Private Function ShowInfo(ByRef ErrMsg As String) As Boolean
     Dim IpSetting As New IPv4Setting
-    Dim regKey As Microsoft.Win32.RegistryKey
+    Dim regKey As Microsoft.Win32.RegistryKey = Nothing
     Try
       ' The key name is the adapter Id that was copied into TxtTemp, not the display name in the
       ' combo box. If the key or a value is missing, a null reference is thrown and reported
@@ -156,8 +156,9 @@ Public Class Main
           'DNS servers
           '-----------
           'Case 1: if the array is nothing, meaning there's no IP input for the interface.
-          If IsDBNull(.GetValue("NameServer")) Then
+          If IsNothing(.GetValue("NameServer")) Then
             IpSetting.DNS1 = ""
+            LblDNS1.Text = "N/A"
             LblDNS2.Visible = False
           Else
             IpSetting.DNS1 = .GetValue("NameServer")
@@ -178,6 +179,7 @@ Public Class Main
       ErrMsg = ""
       Return True
     Catch ex As Exception
+      If Not IsNothing(regKey) Then regKey.Close()
       ErrMsg = ex.Message
       Return False
     End Try
@@ -342,6 +344,7 @@ Public Class Main
               MaxID = Convert.ToInt64(ipSettings.ID)
             End If
             ipSettings.Name = nListNode.Item(IpSettingsName).InnerText
+            ipSettings.Description = If(IsNothing(nListNode.Item(IpSettingsDesc)), "", nListNode.Item(IpSettingsDesc).InnerText)
             ' The node key is the profile ID. Select, save, rename and delete all find the XML
             ' entry again through SelectedNode.Name.
             nChild = nRoot.Nodes.Add(ipSettings.ID, ipSettings.Name)
