@@ -62,7 +62,7 @@ Public Class Main
     End If
   End Sub
 
-  Private Sub CboInterface_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles CboInterface.SelectedIndexChanged
+  Private Sub CboInterface_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles CboInterface.SelectedIndexChanged
     Dim mErrMsg As String = ""
     ' This relies on InitInterfaces filling InterfaceID and Desc in the same order as the combo
     ' items.
