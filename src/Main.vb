@@ -220,7 +220,6 @@ Public Class Main
   ''' every toggle, so the Panel2Collapsed guards turn the second call of each pair into a no-op.
   ''' </summary>
   Private Sub SyncControls()
-    Dim IsDHCP As Boolean = True
     Try
       Select Case Me.OptEnableDHCP.Checked
         Case False  'Manual
@@ -233,7 +232,7 @@ Public Class Main
             ' fields hold.
             CheckAllSettings()
           End If
-        Case IsDHCP  'DHCP
+        Case True  'DHCP
           If Not Me.SplMain.Panel2Collapsed Then
             Me.ChkDNSfromDHCP.Enabled = True
             Me.ChkDNSfromDHCP.Checked = True
@@ -283,7 +282,6 @@ Public Class Main
   ''' </summary>
   Private Sub LoadTree(Optional ByVal Select1st As Boolean = False)
     Dim nListNode As XmlNode  'SettingsList
-    Dim nNode As XmlNode
     Dim ipSettings As New IPv4Setting
     Dim ErrMsg As String = ""
     Dim Doc As New XmlDocument
@@ -488,7 +486,7 @@ Public Class Main
           End If
           Source = "static"
           cmd = "netsh interface ip set address " & _
-            " name=""" & CboInterface.Text.ToString.Replace("""", "") & """" & _
+            " name=""" & CboInterface.Text.Replace("""", "") & """" & _
             " source= " & Source & _
             " addr= " & .IpAddress & _
             " mask= " & .SubnetMask & _
@@ -951,7 +949,7 @@ Public Class Main
     resources.ApplyResources(OptDisableDHCP, "OptDisableDHCP")
     resources.ApplyResources(ChkDNSfromDHCP, "ChkDNSfromDHCP")
     resources.ApplyResources(Label7, "Label7")
-    Me.CmdChange.Text = resources.GetObject("CmdChange.Text").ToString
+    Me.CmdChange.Text = resources.GetString("CmdChange.Text")
     resources.ApplyResources(StaLblNotify, "StaLblNotify")
     resources.ApplyResources(LanaugueToolStripMenuItem, "LanaugueToolStripMenuItem")
     ' These two menu items are looked up under the keys EnglishToolStripMenuItem and
