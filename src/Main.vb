@@ -272,7 +272,7 @@ Public Class Main
       proxy(2) = proxyUserInfo
     End If
 
-    MsgBox(proxyHost & Chr(13) & proxyUserInfo)
+    MsgBox(proxyHost & vbCr & proxyUserInfo)
     Return proxy
   End Function
 
@@ -796,7 +796,7 @@ Public Class Main
       'IP Address check
       If Not IpAddrCtl.IsLegal Then
         If allLegal.Length > 0 Then
-          allLegal = allLegal & Chr(13)
+          allLegal = allLegal & vbCr
         End If
         allLegal = allLegal & LocMgr.GetString("errMsg001")
         KeyIsOk = False
@@ -805,7 +805,7 @@ Public Class Main
       'Subnet Mask check
       If Not SubMask.IsLegal Then
         If allLegal.Length > 0 Then
-          allLegal = allLegal & Chr(13)
+          allLegal = allLegal & vbCr
         End If
         allLegal = allLegal & LocMgr.GetString("errMsg003")
         KeyIsOk = False
@@ -814,7 +814,7 @@ Public Class Main
       'Gateway address check
       If Not GwAddrCtl.IsLegal Then
         If allLegal.Length > 0 Then
-          allLegal = allLegal & Chr(13)
+          allLegal = allLegal & vbCr
         End If
         allLegal = allLegal & LocMgr.GetString("errMsg002")
         KeyIsOk = False
@@ -823,7 +823,7 @@ Public Class Main
       'DNS address
       If Not DnsAddrCtl.IsLegal Then
         If allLegal.Length > 0 Then
-          allLegal = allLegal & Chr(13)
+          allLegal = allLegal & vbCr
         End If
         allLegal = allLegal & LocMgr.GetString("errMsg007")
         DnsIsOk = False
@@ -842,7 +842,7 @@ Public Class Main
           If MaskBits.Substring(Bit, 1) = "1" Then
             If SubnetAddr.Substring(Bit, 1) <> NewNetAddr.Substring(Bit, 1) Then
               If allLegal.Length > 0 Then
-                allLegal = allLegal & Chr(13)
+                allLegal = allLegal & vbCr
               End If
               allLegal = allLegal & LocMgr.GetString("errMsg004")
               KeyIsOk = False
@@ -865,7 +865,7 @@ Public Class Main
         CmdChange.Enabled = True
       ElseIf KeyIsOk Then
         PbChkAll.Image = My.Resources.pngCaution
-        allLegal = allLegal & Chr(13) & LocMgr.GetString("prmMsg016")
+        allLegal = allLegal & vbCr & LocMgr.GetString("prmMsg016")
         CmdSave.Enabled = True
         CmdSaveAs.Enabled = True
         CmdDel.Enabled = True
