@@ -141,13 +141,13 @@ Public Class Main
 
           'Subnet Mask
           '-----------
-          IpSetting.SubnetMask = .GetValue(IpSettingsMask)(0)
+          IpSetting.SubnetMask = .GetValue("SubnetMask")(0)
           CurSubMask.IpAddress = IpSetting.SubnetMask
 
           'Gateway Addr
           '------------
-          If .GetValue(IpSettingsGwAddr).length > 0 Then
-            IpSetting.GatewayAddress = .GetValue(IpSettingsGwAddr)(0)
+          If .GetValue("DefaultGateway").length > 0 Then
+            IpSetting.GatewayAddress = .GetValue("DefaultGateway")(0)
           Else
             IpSetting.GatewayAddress = ""
           End If
