@@ -46,8 +46,8 @@ Public Class Main
 
     'Initialize Image list for Treeview
     Dim ImgList As New ImageList
-    ' The order of the images fixes the indices: 0 is a profile leaf, 1 is closed and 2 is opened.
-    ' LoadTree uses these numbers.
+    ' The order of the images fixes the indices: 0 is the default, kept by the heading node, and
+    ' LoadTree gives the profile leaves 1 (closed) and, when selected, 2 (opened).
     ImgList.Images.Add(My.Resources.pngNode)
     ImgList.Images.Add(My.Resources.icoClosed)
     ImgList.Images.Add(My.Resources.icoOpened)
@@ -434,7 +434,7 @@ Public Class Main
     Dim cmd, mErrMsg As String
     Dim mIpHolder As New IPv4Setting
     ' This is the gateway metric passed to netsh as gwmetric.
-    Dim Gwmtc As String = "30"
+    Dim GwMetric As String = "30"
     Dim Source, Register As String
     mErrMsg = ""
     Try
@@ -491,7 +491,7 @@ Public Class Main
             " addr= " & .IpAddress & _
             " mask= " & .SubnetMask & _
             " gateway= " & .GatewayAddress & _
-            " gwmetric= " & Gwmtc
+            " gwmetric= " & GwMetric
           Shell(cmd, AppWinStyle.Hide, True)
         End If
 
